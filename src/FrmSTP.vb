@@ -79,10 +79,10 @@ Public Class FrmSTP
         Txt3.Text = Trim(Txt3.Text)
         Txt2.Text = Replace(Txt2.Text, ",", ".")
         If Not IsDate(Txt1.Text) Then
-            AddMessage(LngStr("0073", strLNG), Txt4)
+            AddMessage(LngStr("0073", strLNG), Txt4, False, 50)
             Txt1.Select()
         ElseIf Not IsNumeric(Txt2.Text) Then
-            AddMessage(LngStr("0130", strLNG), Txt4)
+            AddMessage(LngStr("0130", strLNG), Txt4, False, 50)
             Txt2.Select()
         Else
             IsValid = True
