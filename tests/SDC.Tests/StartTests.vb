@@ -4,9 +4,8 @@ Public Class StartTests
     <Fact>
     Public Sub Job1_StartCreatesDatabaseWithTablesAndSampleLines()
         Ui.Run(Sub()
-                   Dim folder = Ui.NewDataFolder("Language", "EN")
-                   MyProject.Forms.FrmSDC.Show()
-                   Ui.PumpUntil(Function() MyProject.Forms.FrmSDC.Lbl1.Text.Contains("sample"))
+                   Ui.StartPanel("Language", "EN")
+                   Dim folder = SDC.Program.Path
                    Assert.True(File.Exists(Path.Combine(folder, "SDC.sqlite")))
                    Assert.True(Directory.Exists(Path.Combine(folder, "Archive")))
                    For Each table In {"SDC_BMI", "SDC_BPD", "SDC_CAL", "SDC_DAT", "SDC_LFT", "SDC_LTP", "SDC_SET", "SDC_STP", "SDC_TMP"}

@@ -33,6 +33,10 @@ Public Class Ui
                          Catch ex As Exception
                              failure = ex
                          End Try
+                         ' A failed test leaves no screen open for the next one.
+                         For Each leftOver In Application.OpenForms.Cast(Of Form)().ToList()
+                             leftOver.Dispose()
+                         Next
                          done.Set()
                      End Sub)
             done.Wait()
@@ -64,5 +68,36 @@ Public Class Ui
             SDC.Program.SetSetting(settings(i), settings(i + 1))
         Next
         Return SDC.Program.Path
+    End Function
+
+    ''' <summary>
+    ''' A new data folder with the given settings, and the panel started on it as the program
+    ''' starts it: FrmSDC creates the tables and fills its label on the first timer tick.
+    ''' </summary>
+    Public Shared Function StartPanel(ParamArray settings() As String) As SDC.FrmSDC
+        NewDataFolder(settings)
+        Dim panel = SDC.My.MyProject.Forms.FrmSDC
+        panel.Show()
+        Assert.True(PumpUntil(Function() panel.Lbl1.Text <> "Lbl1"), "panel filled")
+        Return panel
+    End Function
+
+    ''' <summary>A key pressed on the given form, as the form's KeyDown sees it.</summary>
+    Public Shared Sub Press(form As Form, key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {New KeyEventArgs(key)})
+    End Sub
+
+    ''' <summary>The first column of each row the query returns, as text.</summary>
+    Public Shared Function Query(sql As String) As List(Of String)
+        Dim rows As New List(Of String)
+        Using connection As New System.Data.SQLite.SQLiteConnection(SDC.Program.DbPrdConnectionString)
+            connection.Open()
+            Using command As New System.Data.SQLite.SQLiteCommand(sql, connection), reader = command.ExecuteReader()
+                While reader.Read()
+                    rows.Add(reader(0).ToString())
+                End While
+            End Using
+        End Using
+        Return rows
     End Function
 End Class
