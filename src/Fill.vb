@@ -72,6 +72,8 @@ Public Class Fill
         SQLiteConnect1.Close()
 
         SQLiteDadapter.Fill(DBdata, Database)
+        ' Unbinding first lets Mono's grid drop the old columns before it binds the new data.
+        DGV.DataSource = Nothing
         DGV.DataSource = DBdata
         DGV.DataMember = Database
 
