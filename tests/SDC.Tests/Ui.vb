@@ -87,6 +87,12 @@ Public Class Ui
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {New KeyEventArgs(key)})
     End Sub
 
+    ''' <summary>A click on a grid cell, as the grid's CellClick sees it.</summary>
+    Public Shared Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
+        grid.CurrentCell = grid(column, row)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+    End Sub
+
     ''' <summary>The first column of each row the query returns, as text.</summary>
     Public Shared Function Query(sql As String) As List(Of String)
         Dim rows As New List(Of String)

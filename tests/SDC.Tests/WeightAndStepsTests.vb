@@ -1,0 +1,54 @@
+Imports SDC.My
+
+Public Class WeightAndStepsTests
+    <Fact>
+    Public Sub Job9_WeightIsStoredWithBmiThenChangedAndDeleted()
+        Ui.Run(Sub()
+                   Ui.Press(Ui.StartPanel("Language", "EN", "Length", "180"), Keys.F9)
+                   Dim bmi = MyProject.Forms.FrmBMI
+                   bmi.Txt3.Text = "81"
+                   bmi.Btn1.PerformClick()
+                   Assert.Equal({"25"}, Ui.Query("SELECT `BMI` FROM `SDC_BMI`"))
+                   Assert.Equal(1, bmi.Dgv1.Rows.Count)
+                   Assert.Equal({"Weight", "BMI", "Avg weight", "Avg BMI"}, bmi.Cht1.Series.Select(Function(s) s.LegendText))
+                   Ui.ClickCell(bmi.Dgv1, 1, 0)
+                   bmi.Txt3.Text = "90"
+                   bmi.Btn1.PerformClick()
+                   Assert.Equal({"27.8"}, Ui.Query("SELECT `BMI` FROM `SDC_BMI`"))
+                   Ui.ClickCell(bmi.Dgv1, 1, 0)
+                   bmi.Btn2.PerformClick()
+                   Assert.Empty(Ui.Query("SELECT `ID` FROM `SDC_BMI`"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Job10_MetresFollowFromHeightSexAndSteps()
+        For Each sex In {({"True", "7470"}), ({"False", "7434"})}
+            Ui.Run(Sub()
+                       Ui.Press(Ui.StartPanel("Language", "EN", "Length", "180", "Male", sex(0), "Birth", "1970-05-01"), Keys.F10)
+                       Dim stp = MyProject.Forms.FrmSTP
+                       stp.Txt2.Text = "10000"
+                       stp.Btn1.PerformClick()
+                       Assert.Equal({sex(1)}, Ui.Query("SELECT `MTR` FROM `SDC_STP`"))
+                   End Sub)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Job10_NormsComeFromLifetimeTableByAge()
+        ' Age in whole years from the birth year: 40 falls in 20-65, 70 in 66-75.
+        For Each norm In {({(Today.Year - 40) & "-05-01", "3000", "7000", "11500"}), ({(Today.Year - 70) & "-05-01", "3000", "7000", "10500"})}
+            Ui.Run(Sub()
+                       Ui.Press(Ui.StartPanel("Language", "EN", "Length", "180", "Birth", norm(0)), Keys.F10)
+                       Dim stp = MyProject.Forms.FrmSTP
+                       stp.Txt1.Text = Today.ToString("yyyy-MM-dd")
+                       stp.Txt2.Text = "5000"
+                       stp.Btn1.PerformClick()
+                       Dim row = stp.Dgv1.Rows(0)
+                       Assert.Equal(norm(1), row.Cells("Minimum").Value.ToString())
+                       Assert.Equal(norm(2), row.Cells("Ideal min").Value.ToString())
+                       Assert.Equal(norm(3), row.Cells("Ideal max").Value.ToString())
+                   End Sub)
+        Next
+    End Sub
+End Class
