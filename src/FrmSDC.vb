@@ -1096,7 +1096,7 @@ Public Class FrmSDC
 
     Try
 
-      strURL = "https://api.ipify.org"
+      strURL = If(Environment.GetEnvironmentVariable("SDC_IPV4_URL"), "https://api.ipify.org")
       wsoCAL = New HttpClient()
 
       Try
@@ -1158,7 +1158,7 @@ Public Class FrmSDC
 
     Try
 
-      strURL = "https://api64.ipify.org"
+      strURL = If(Environment.GetEnvironmentVariable("SDC_IPV6_URL"), "https://api64.ipify.org")
       wsoCAL = New HttpClient()
 
       Try
