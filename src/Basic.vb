@@ -208,7 +208,7 @@ Public Class Tijd
         Dim intStart% = intDay - dtmDate.DayOfWeek
         If intStart% >= 0 Then intWeek -= 1
         intStart += (intWeek * 7)
-        If intStart <= Date.DaysInMonth(intYear, intMonth) Then
+        If intStart < Date.DaysInMonth(intYear, intMonth) Then
             Return DateAdd(DateInterval.Day, intStart, dtmDate)
         End If
         ' Nothing here is Date's default value, which callers have to test for.
@@ -221,6 +221,12 @@ Public Class Tijd
         ' with that previous year.
         If intWeek > 50 And Month(DateIn) = 1 Then
             DateIn = DateAdd(DateInterval.Year, -1, DateIn)
+        End If
+        ' Late December days whose week has four days in the new year are week 1 of that year;
+        ' DatePart numbers them 53, and a week later is then week 2.
+        If intWeek = 53 And Month(DateIn) = 12 And DatePart(DateInterval.WeekOfYear, DateAdd(DateInterval.Day, 7, DateIn), FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays) = 2 Then
+            intWeek = 1
+            DateIn = DateAdd(DateInterval.Year, 1, DateIn)
         End If
         WeekWithYear = $"{Year(DateIn).ToString}-{Format$(intWeek, "00").ToString}"
     End Function
