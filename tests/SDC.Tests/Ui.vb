@@ -12,6 +12,12 @@ Public Class Ui
     Private Shared ReadOnly Work As New BlockingCollection(Of Action)
     Private Shared ReadOnly Worker As Thread = StartWorker()
 
+    Shared Sub New()
+        ' The Explorer stand-in, as the README's start command finds it.
+        Dim stubs = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs"))
+        Environment.SetEnvironmentVariable("PATH", stubs & IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
     Private Shared Function StartWorker() As Thread
         Dim t As New Thread(Sub()
                                 For Each job In Work.GetConsumingEnumerable()
