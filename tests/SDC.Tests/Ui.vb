@@ -5,7 +5,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs test code on one UI thread for the whole run, since the program's default form
-''' instances and Program's shared fields live for the process. Each test class gets its own
+''' instances and Program's shared fields live for the process. Each test starts on its own
 ''' localappdata folder.
 ''' </summary>
 Public Class Ui
@@ -65,7 +65,7 @@ Public Class Ui
     ''' Points localappdata at a new folder, creates SDC's database there through Program and
     ''' stores the given settings, so that FrmSDC starts without asking for a language.
     ''' </summary>
-    Public Shared Function NewDataFolder(ParamArray settings() As String) As String
+    Public Shared Sub NewDataFolder(ParamArray settings() As String)
         Dim root = Path.Combine(Path.GetTempPath(), "sdc-test-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(root)
         Environment.SetEnvironmentVariable("localappdata", root)
@@ -73,8 +73,7 @@ Public Class Ui
         For i = 0 To settings.Length - 2 Step 2
             SDC.Program.SetSetting(settings(i), settings(i + 1))
         Next
-        Return SDC.Program.Path
-    End Function
+    End Sub
 
     ''' <summary>
     ''' A new data folder with the given settings, and the panel started on it as the program
