@@ -23,7 +23,8 @@ Public Class FrmBMI
         ' Val reads only a dot as the decimal separator, so a comma is swapped first; otherwise
         ' "81,5" would read as 81.
         dblWGH = Val(Replace(Txt3.Text, ",", ".")) * 10000
-        strBMI = Math.Round(dblWGH / dblHGT, 1).ToString
+        ' As a Decimal, the Infinity of a missing height throws here instead of reaching the SQL text.
+        strBMI = Math.Round(CDec(dblWGH / dblHGT), 1).ToString
       Catch
         ' If the calculation throws, the entry is still saved, with a BMI of 0.
         strBMI = "0"

@@ -172,5 +172,8 @@ Public Class FrmLOG
         Program.SetSetting("Birth", Txt1.Text)
         Program.SetSetting("Male", Cbx1.Checked.ToString)
         Program.SetSetting("Length", Txt2.Text)
+        strBRT = Txt1.Text
+        blnMAL = Cbx1.Checked
+        strHGT = Txt2.Text
     End Sub
 End Class

@@ -22,6 +22,34 @@ Public Class WeightAndStepsTests
     End Sub
 
     <Fact>
+    Public Sub Job12_SettingsReachWeightAndStepsAtOnceAndNoHeightGivesBmiZero()
+        Ui.Run(Sub()
+                   Dim panel = Ui.StartPanel("Language", "EN")
+                   Ui.Press(panel, Keys.F9)
+                   MyProject.Forms.FrmBMI.Txt3.Text = "81"
+                   MyProject.Forms.FrmBMI.Btn1.PerformClick()
+                   Assert.Equal({"0"}, Ui.Query("SELECT `BMI` FROM `SDC_BMI`"))
+                   MyProject.Forms.FrmBMI.Close()
+
+                   Ui.Press(panel, Keys.F12)
+                   Dim log = MyProject.Forms.FrmLOG
+                   log.Txt1.Text = "1970-05-20"
+                   log.Txt2.Text = "180"
+                   log.Cbx1.Checked = True
+                   log.Btn1.PerformClick()
+                   Ui.Press(panel, Keys.F9)
+                   MyProject.Forms.FrmBMI.Txt3.Text = "81"
+                   MyProject.Forms.FrmBMI.Btn1.PerformClick()
+                   Assert.Equal({"0", "25"}, Ui.Query("SELECT `BMI` FROM `SDC_BMI` ORDER BY `ID`"))
+                   MyProject.Forms.FrmBMI.Close()
+                   Ui.Press(panel, Keys.F10)
+                   MyProject.Forms.FrmSTP.Txt2.Text = "8000"
+                   MyProject.Forms.FrmSTP.Btn1.PerformClick()
+                   Assert.Equal({"5976"}, Ui.Query("SELECT `MTR` FROM `SDC_STP`"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Job10_MetresFollowFromHeightSexAndSteps()
         For Each sex In {({"True", "7470"}), ({"False", "7434"})}
             Ui.Run(Sub()
