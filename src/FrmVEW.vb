@@ -28,9 +28,10 @@ Public Class FrmVEW
     blnINI = True
     Fill.FillCombo("SELECT JAAR FROM (SELECT DISTINCT SUBSTR(`Date`, 1, 4) AS JAAR FROM `SDC_CAL`) ORDER BY JAAR", "JAAR", Cmb1)
 
+    ' Language clears the message box, so it runs before LoadReg, which may write message 0095.
+    Call Language()
     ' LoadReg runs before Laden so strWHR and the year are set first.
     Call LoadReg()
-    Call Language()
     Laden()
     blnINI = False
   End Sub

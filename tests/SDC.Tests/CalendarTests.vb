@@ -87,4 +87,12 @@ Public Class CalendarTests
                    Assert.Equal(#2024-12-31#, CDate(vew.Dgv1(1, 365).Value))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Job6_ViewSaysWhenTheRememberedYearHasNoCalendar()
+        Ui.Run(Sub()
+                   Ui.Press(Ui.StartPanel("Language", "EN", "Year", "2023"), Keys.F6)
+                   Assert.Contains(SDC.ModSDC.LngStr("0095", "EN"), MyProject.Forms.FrmVEW.Txt1.Text)
+               End Sub)
+    End Sub
 End Class
