@@ -45,12 +45,16 @@ Public Class DataBase
 
     End Sub
 
-    Public Shared Sub DbSQLExecuteSingle(ByVal SQLCommand As String)
+    Public Shared Sub DbSQLExecuteSingle(ByVal SQLCommand As String, ByVal ParamArray Values() As Object)
 
         Dim SQLiteConnect1 As New SQLiteConnection()
         SQLiteConnect1.ConnectionString = SDC.Program.DbPrdConnectionString
         SQLiteConnect1.Open()
         Dim SQLiteCmd1 As New SQLiteCommand(SQLCommand, SQLiteConnect1)
+        ' Each value is bound, in order, to a ? in the command.
+        For Each Value As Object In Values
+            SQLiteCmd1.Parameters.Add(New SQLiteParameter With {.Value = Value})
+        Next
         SQLiteCmd1.ExecuteNonQuery()
         SQLiteConnect1.Close()
 
@@ -173,6 +177,7 @@ Public Class DataBase
             IsTable = False
         End If
 
+        SQLiteReader1.Close()
         SQLiteCmd1.Dispose()
         SQLiteConnect1.Close()
 

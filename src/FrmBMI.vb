@@ -36,7 +36,7 @@ Public Class FrmBMI
       If IsRecord(String.Format("SELECT `ID` FROM `SDC_BMI` WHERE `ID` = {0};",
                                 Lbl2.Text)) Then
         DbSQLExecuteSingle(String.Format("UPDATE `SDC_BMI` SET `Date` = '{0}', `Weight` = {1}, `BMI` = {2}, `Description`  = '{3}' WHERE `ID` = {4};",
-                        Escape(Txt1.Text),
+                        Format(CDate(Txt1.Text), "yyyy-MM-dd"),
                         strWGH,
                         Replace(strBMI, ",", "."),
                         Escape(Txt5.Text),
@@ -45,7 +45,7 @@ Public Class FrmBMI
         intRow = Dgv1.CurrentCell.RowIndex
       Else
         DbSQLExecuteSingle(String.Format("INSERT INTO `SDC_BMI` (`Date`, `Weight`, `BMI`, `Description`) VALUES('{0}', {1}, {2}, '{3}');",
-                                         Escape(Txt1.Text),
+                                         Format(CDate(Txt1.Text), "yyyy-MM-dd"),
                                          strWGH,
                                          Replace(strBMI, ",", "."),
                                          Escape(Txt5.Text)))
@@ -85,7 +85,8 @@ Public Class FrmBMI
   ''' </summary>
   Private Sub Dgv1_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Dgv1.CellClick
     ' Cells are found by the localized column aliases from Laden's SELECT with backticks stripped,
-    ' so the two must stay in step.
+    ' so the two must stay in step. A header click on an empty grid leaves no row to show.
+    If Dgv1.CurrentRow Is Nothing Then Exit Sub
     Lbl2.Text = Dgv1.CurrentRow.Cells(Replace(LngStr("0411", strLNG), "`", "")).Value.ToString
     Btn2.Enabled = True
     Btn1.Text = LngStr("0067", strLNG)

@@ -15,16 +15,16 @@ Public Class FrmBPD
         If DataBase.IsRecord(String.Format("SELECT `ID` FROM `SDC_BPD` WHERE `ID` = {0}", Lbl2.Text)) Then
 
             'UPDATE
-            DataBase.DbSQLExecuteSingle(String.Format("UPDATE `SDC_BPD` SET `Date` = '{0}', `Systole` = {1}, `Diastole` = {2}, `Pulse` = {3}, Description='{4}' WHERE `ID` = {5};",
-                Txt1.Text, Txt2.Text, Txt3.Text, Txt4.Text, Escape(Txt5.Text), Lbl2.Text))
+            DataBase.DbSQLExecuteSingle(String.Format("UPDATE `SDC_BPD` SET `Date` = ?, `Systole` = {0}, `Diastole` = {1}, `Pulse` = {2}, Description='{3}' WHERE `ID` = {4};",
+                Txt2.Text, Txt3.Text, Txt4.Text, Escape(Txt5.Text), Lbl2.Text), Format(CDate(Txt1.Text), "yyyy-MM-dd HH:mm:ss"))
             ' The edited row index is kept so Laden can hand it to FillGridAndChart. It must be
             ' read before Laden reloads the grid.
             intRow = Dgv1.CurrentCell.RowIndex
 
         Else
             'INSERT
-            DataBase.DbSQLExecuteSingle(String.Format("INSERT INTO `SDC_BPD` (`Date`, `Systole`, `Diastole`, `Pulse`, `Description`) VALUES('{0}',{1},{2},{3},'{4}');",
-                Txt1.Text, Txt2.Text, Txt3.Text, Txt4.Text, Escape(Txt5.Text)))
+            DataBase.DbSQLExecuteSingle(String.Format("INSERT INTO `SDC_BPD` (`Date`, `Systole`, `Diastole`, `Pulse`, `Description`) VALUES(?,{0},{1},{2},'{3}');",
+                Txt2.Text, Txt3.Text, Txt4.Text, Escape(Txt5.Text)), Format(CDate(Txt1.Text), "yyyy-MM-dd HH:mm:ss"))
             ' A new reading has no known row yet, so -1 means no row to reselect.
             intRow = -1
 
@@ -62,6 +62,8 @@ Public Class FrmBPD
 
         'Es wurde in der Dgv1 ein Row ausgewählt - Daten anzeigen & speichern
 
+        ' A header click on an empty grid leaves no row to show.
+        If Dgv1.CurrentRow Is Nothing Then Exit Sub
         Tim1.Enabled = False
 
         ' Cells are looked up by the localized column aliases from Laden with backticks removed.
@@ -106,8 +108,8 @@ Public Class FrmBPD
     End Sub
 
     ''' <summary>
-    ''' Trims every field and writes it back, so the trimmed text is what gets saved. Txt1 and Txt5
-    ''' are not checked further.
+    ''' Trims every field and writes it back, so the trimmed text is what gets saved; the date goes in
+    ''' as yyyy-MM-dd HH:mm:ss. Txt5 is not checked further.
     ''' </summary>
     Private Function IsValid() As Boolean
 
@@ -118,6 +120,12 @@ Public Class FrmBPD
         Txt3.Text = Trim(Txt3.Text)
         Txt4.Text = Trim(Txt4.Text)
         Txt5.Text = Trim(Txt5.Text)
+
+        If Not IsDate(Txt1.Text) Then
+            AddMessage(ModSDC.LngStr("0073", strLNG), Txt6, False, 50)
+            Txt1.Select()
+            Return False
+        End If
 
         If Not IsNumeric(Txt2.Text) Or Val(Txt2.Text) < 50 Or Val(Txt2.Text) > 300 Then
             AddMessage(ModSDC.LngStr("0119", strLNG), Txt6, False, 50)

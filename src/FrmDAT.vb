@@ -36,13 +36,13 @@ Public Class FrmDAT
                 ' NULL and not as an empty string.
                 strDate1 = "Null"                                                                                         ' Also auf "Null" setzen
             Else                                                                                                          ' Datum ist vorhanden
-                strDate1 = "'" & Txt3.Text & "'"                                                                          ' Wert übernehmen
+                strDate1 = "'" & Format(CDate(Txt3.Text), "yyyy-MM-dd") & "'"                                             ' Wert übernehmen
             End If
 
             If Txt4.Text = "" Then                                                                                        ' Datum bis ist leer
                 strDate2 = "Null"                                                                                         ' Also auf "Null" setzen
             Else                                                                                                          ' Datum ist vorhanden
-                strDate2 = "'" & Txt4.Text & "'"                                                                          ' Wert übernehmen
+                strDate2 = "'" & Format(CDate(Txt4.Text), "yyyy-MM-dd") & "'"                                             ' Wert übernehmen
             End If
 
             If Txt5.Text = "" Then                                                                                        ' Anzahl ist leer
@@ -306,6 +306,7 @@ Public Class FrmDAT
     ' User clicks Grid ---------------------------------------------------------------------------------------------------
     Private Sub Dgv3_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv1.CellClick
 
+        If Dgv1.CurrentRow Is Nothing Then Exit Sub                                                                       ' Kopfzeile einer leeren Tabelle
         ' Grid columns are found by the translated aliases used in Laden, with backticks removed
         ' to match the column names.
         Txt1.Text = Dgv1.CurrentRow.Cells(Replace(LngStr("0411", strLNG), "`", "")).Value.ToString()                      ' Textbox1 befüllen

@@ -10,17 +10,17 @@ Public Class FrmSTP
     Private Sub Btn1_Click(sender As Object, e As EventArgs) Handles Btn1.Click
         If IsValid() Then
             Dim strSTP As String
-            dblSTP = GetSetting("Length", "")
+            dblSTP = Val(GetSetting("Length", ""))
             If blnMAL Then dblSTP *= 0.415 Else dblSTP *= 0.413
             dblSTP = Math.Round(dblSTP, 3)
             dblSTP = Math.Round((dblSTP * Txt2.Text) / 100, 0)
             strSTP = dblSTP.ToString
             strSTP = Replace(strSTP, ",", ".")
             If IsRecord(String.Format("SELECT `ID` FROM `SDC_STP` WHERE `ID` = {0}", Lbl2.Text)) Then
-                DbSQLExecuteSingle(String.Format("UPDATE `SDC_STP` SET `Date` = '{0}', `Steps` = {1}, MTR = {2}, `Description` = '{3}' WHERE `ID` = {4};", Txt1.Text, Txt2.Text, strSTP, Escape(Txt3.Text), Lbl2.Text))
+                DbSQLExecuteSingle(String.Format("UPDATE `SDC_STP` SET `Date` = '{0}', `Steps` = {1}, MTR = {2}, `Description` = '{3}' WHERE `ID` = {4};", Format(CDate(Txt1.Text), "yyyy-MM-dd"), Txt2.Text, strSTP, Escape(Txt3.Text), Lbl2.Text))
                 intRow = Dgv1.CurrentCell.RowIndex
             Else
-                DbSQLExecuteSingle(String.Format("INSERT INTO `SDC_STP` (`Date`, `Steps`, `MTR`, `Description`) VALUES('{0}', {1}, {2}, '{3}');", Txt1.Text, Txt2.Text, strSTP, Escape(Txt3.Text)))
+                DbSQLExecuteSingle(String.Format("INSERT INTO `SDC_STP` (`Date`, `Steps`, `MTR`, `Description`) VALUES('{0}', {1}, {2}, '{3}');", Format(CDate(Txt1.Text), "yyyy-MM-dd"), Txt2.Text, strSTP, Escape(Txt3.Text)))
                 intRow = -1
             End If
             Laden()
@@ -44,6 +44,7 @@ Public Class FrmSTP
     End Sub
 
     Private Sub Dgv4_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv1.CellClick
+        If Dgv1.CurrentRow Is Nothing Then Exit Sub
         Lbl2.Text = Dgv1.CurrentRow.Cells(Replace(LngStr("0411", strLNG), "`", "")).Value.ToString
         Btn2.Enabled = True
         Btn1.Text = LngStr("0067", strLNG)

@@ -37,6 +37,9 @@ Public Class BloodPressureTests
                        Reading(bpd, check(0), check(1), check(2))
                        Assert.Contains(SDC.ModSDC.LngStr(check(3), "EN"), bpd.Txt6.Text)
                    Next
+                   bpd.Txt1.Text = "someday"
+                   Reading(bpd, "120", "80", "70")
+                   Assert.Contains(SDC.ModSDC.LngStr("0073", "EN"), bpd.Txt6.Text)
                    Assert.Empty(Ui.Query("SELECT `ID` FROM `SDC_BPD`"))
                End Sub)
     End Sub
@@ -55,6 +58,25 @@ Public Class BloodPressureTests
                    bpd.Btn2.PerformClick()
                    Assert.Empty(Ui.Query("SELECT `ID` FROM `SDC_BPD`"))
                    Assert.Equal(0, bpd.Dgv1.Rows.Count)
+                   Ui.ClickHeader(bpd)
+                   Assert.True(bpd.Tim1.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Job8_LocalDateIsStoredAsIsoAndAnUnreadableOneLeavesTheScreenUsable()
+        Ui.Run(Sub()
+                   Ui.Press(Ui.StartPanel("Language", "EN"), Keys.F8)
+                   Dim bpd = MyProject.Forms.FrmBPD
+                   Ui.InCulture("nl-NL", Sub()
+                                             bpd.Txt1.Text = Today.ToString("d-M-yyyy") & " 9:05"
+                                             Reading(bpd, "120", "80", "70")
+                                         End Sub)
+                   Assert.Equal({Today.ToString("yyyy-MM-dd") & " 09:05:00"}, Ui.Query("SELECT `Date` || '' FROM `SDC_BPD`"))
+                   ' A reading whose date was stored as typed, as an earlier version did.
+                   Ui.Query("INSERT INTO `SDC_BPD` (`Date`, `Systole`, `Diastole`, `Pulse`) VALUES ('someday', 120, 80, 70)")
+                   Assert.ThrowsAny(Of FormatException)(Sub() bpd.Btn4.PerformClick())
+                   Assert.True(bpd.Enabled)
                End Sub)
     End Sub
 End Class

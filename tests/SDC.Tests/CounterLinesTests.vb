@@ -35,6 +35,13 @@ Public Class CounterLinesTests
                    dat.Btn2.PerformClick()
                    Assert.Empty(Ui.Query("SELECT `ID` FROM `SDC_DAT` WHERE `ID` = 22"))
                    Assert.Equal(12, dat.Dgv1.Rows.Count)
+                   Ui.InCulture("nl-NL", Sub() Line(dat, 0, "24", "Trip", "1-7-2024", "15.7.2024"))
+                   Assert.Equal({"2024-07-01;2024-07-15"}, Ui.Query("SELECT `Date From` || ';' || `Date To` FROM `SDC_DAT` WHERE `ID` = 24"))
+                   Ui.Query("DELETE FROM `SDC_DAT` WHERE `ID` <> 24")
+                   ClickId(dat, "24")
+                   dat.Btn2.PerformClick()
+                   Ui.ClickHeader(dat)
+                   Assert.Equal(0, dat.Dgv1.Rows.Count)
                End Sub)
     End Sub
 

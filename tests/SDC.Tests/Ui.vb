@@ -98,6 +98,42 @@ Public Class Ui
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
     End Sub
 
+    ''' <summary>
+    ''' A click on the grid's header row, which Windows hands to the form's CellClick handler as row
+    ''' -1. Mono's grid raises no CellClick for it, so the handler is called here as Windows does.
+    ''' </summary>
+    Public Shared Sub ClickHeader(form As Form)
+        Dim handler = form.GetType().GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Single(Function(m) m.Name.EndsWith("_CellClick"))
+        handler.Invoke(form, {Nothing, New DataGridViewCellEventArgs(1, -1)})
+    End Sub
+
+    ''' <summary>Runs body with the regional settings of the given culture, as a user with them has it.</summary>
+    Public Shared Sub InCulture(name As String, body As Action)
+        Dim before = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+        Try
+            body()
+        Finally
+            Thread.CurrentThread.CurrentCulture = before
+        End Try
+    End Sub
+
+    ''' <summary>Runs body, closing each message box it opens; returns how many there were.</summary>
+    Public Shared Function Dismissing(body As Action) As Integer
+        Dim boxes = 0
+        Using closer As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler closer.Tick, Sub()
+                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                            boxes += 1
+                                            box.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            body()
+        End Using
+        Return boxes
+    End Function
+
     ''' <summary>The first column of each row the query returns, as text.</summary>
     Public Shared Function Query(sql As String) As List(Of String)
         Dim rows As New List(Of String)

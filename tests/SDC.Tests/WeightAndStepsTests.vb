@@ -6,9 +6,13 @@ Public Class WeightAndStepsTests
         Ui.Run(Sub()
                    Ui.Press(Ui.StartPanel("Language", "EN", "Length", "180"), Keys.F9)
                    Dim bmi = MyProject.Forms.FrmBMI
-                   bmi.Txt3.Text = "81"
-                   bmi.Btn1.PerformClick()
-                   Assert.Equal({"25"}, Ui.Query("SELECT `BMI` FROM `SDC_BMI`"))
+                   Ui.ClickHeader(bmi)
+                   Ui.InCulture("nl-NL", Sub()
+                                             bmi.Txt1.Text = Today.ToString("d-M-yyyy")
+                                             bmi.Txt3.Text = "81"
+                                             bmi.Btn1.PerformClick()
+                                         End Sub)
+                   Assert.Equal({Today.ToString("yyyy-MM-dd") & ";25.0"}, Ui.Query("SELECT `Date` || ';' || `BMI` FROM `SDC_BMI`"))
                    Assert.Equal(1, bmi.Dgv1.Rows.Count)
                    Assert.Equal({"Weight", "BMI", "Avg weight", "Avg BMI"}, bmi.Cht1.Series.Select(Function(s) s.LegendText))
                    Ui.ClickCell(bmi.Dgv1, 1, 0)
@@ -22,7 +26,7 @@ Public Class WeightAndStepsTests
     End Sub
 
     <Fact>
-    Public Sub Job12_SettingsReachWeightAndStepsAtOnceAndNoHeightGivesBmiZero()
+    Public Sub Job12_SettingsReachWeightAndStepsAtOnceAndNoHeightGivesBmiAndMetresZero()
         Ui.Run(Sub()
                    Dim panel = Ui.StartPanel("Language", "EN")
                    Ui.Press(panel, Keys.F9)
@@ -30,6 +34,14 @@ Public Class WeightAndStepsTests
                    MyProject.Forms.FrmBMI.Btn1.PerformClick()
                    Assert.Equal({"0"}, Ui.Query("SELECT `BMI` FROM `SDC_BMI`"))
                    MyProject.Forms.FrmBMI.Close()
+                   Ui.Press(panel, Keys.F10)
+                   Ui.InCulture("nl-NL", Sub()
+                                             MyProject.Forms.FrmSTP.Txt1.Text = "1-7-2024"
+                                             MyProject.Forms.FrmSTP.Txt2.Text = "8000"
+                                             MyProject.Forms.FrmSTP.Btn1.PerformClick()
+                                         End Sub)
+                   Assert.Equal({"2024-07-01;0"}, Ui.Query("SELECT `Date` || ';' || `MTR` FROM `SDC_STP`"))
+                   MyProject.Forms.FrmSTP.Close()
 
                    Ui.Press(panel, Keys.F12)
                    Dim log = MyProject.Forms.FrmLOG
@@ -45,7 +57,7 @@ Public Class WeightAndStepsTests
                    Ui.Press(panel, Keys.F10)
                    MyProject.Forms.FrmSTP.Txt2.Text = "8000"
                    MyProject.Forms.FrmSTP.Btn1.PerformClick()
-                   Assert.Equal({"5976"}, Ui.Query("SELECT `MTR` FROM `SDC_STP`"))
+                   Assert.Equal({"0", "5976"}, Ui.Query("SELECT `MTR` FROM `SDC_STP` ORDER BY `ID`"))
                End Sub)
     End Sub
 
@@ -55,6 +67,7 @@ Public Class WeightAndStepsTests
             Ui.Run(Sub()
                        Ui.Press(Ui.StartPanel("Language", "EN", "Length", "180", "Male", sex(0), "Birth", "1970-05-01"), Keys.F10)
                        Dim stp = MyProject.Forms.FrmSTP
+                       Ui.ClickHeader(stp)
                        stp.Txt2.Text = "10000"
                        stp.Btn1.PerformClick()
                        Assert.Equal({sex(1)}, Ui.Query("SELECT `MTR` FROM `SDC_STP`"))
