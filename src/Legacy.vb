@@ -117,12 +117,15 @@ Public Class Legacy
         dblDeclinatie = 0.39782 * Math.Sin(dblSeizoensHoek * dblBER)
         dblS = Math.Cos(Math.Asin(dblDeclinatie))
         ' 90.8333 degrees is 90°50', the zenith used for sunrise and sunset. A value above 1 or
-        ' below -1 means no rise or no set that day at this latitude.
+        ' below -1 means no rise or no set that day at this latitude; it is then held at the limit,
+        ' so rise and set both fall at noon or twelve hours apart.
         dblC = (Math.Cos(90.83333333333333 * dblBER) - dblDeclinatie * Math.Sin(Latitude * dblBER)) / (dblS * Math.Cos(Latitude * dblBER))
         If dblC > 1 Then
             MsgBox("Sun never rises on " & Format(dtmInputDate, "dddd,MMM d yyyy"), vbOKOnly + vbCritical)
+            dblC = 1
         ElseIf dblC < -1 Then
             MsgBox("Sun never sets on  " & Format(dtmInputDate, "dddd,MMM d yyyy"), vbOKOnly + vbCritical)
+            dblC = -1
         End If
         If blnSetRise Then
             ' Rising is on the eastern side, hence 360 minus the hour angle.
@@ -134,8 +137,9 @@ Public Class Legacy
         ' Local mean time minus longitude hours gives UTC.
         dblE = dblKeerkringsboog + dblSeizoensHoekAarde - 0.06571 * dblD - 6.622 - dblLongitudeToLatitude
         Dim arrT() As String = Split(UTCOffSet(dtmInputDate), ":")
-        ' The string parts convert to numbers implicitly, so "+05" and "30" give 5.5.
-        dblT = arrT(0) + arrT(1) / 60
+        ' The string parts convert to numbers implicitly, and the minutes take the hours' sign, so
+        ' "+05" and "30" give 5.5 and "-03" and "30" give -3.5.
+        dblT = arrT(0) + If(arrT(0).StartsWith("-"), -1, 1) * arrT(1) / 60
         dblU = dblE + dblT
         ' Brings the hour back into the 0 to 24 range after adding the offset.
         If dblU > 24 Then

@@ -56,8 +56,11 @@ Public Class VCalendar
     End Function
     Private Shared Function VESCAPE(strIN As String) As String
         ' Backslashes go first so the escapes added next are not doubled. Example: "a,b;c" becomes
-        ' "a\,b\;c".
+        ' "a\,b\;c", and a line break becomes "\n".
         strIN = Replace(strIN, "\", "\\")
+        strIN = Replace(strIN, vbCrLf, "\n")
+        strIN = Replace(strIN, vbCr, "\n")
+        strIN = Replace(strIN, vbLf, "\n")
         strIN = Replace(strIN, ",", "\,")
         strIN = Replace(strIN, ";", "\;")
         Return strIN

@@ -5,6 +5,7 @@ Public Class RulesTests
     Public Sub Job15_LocationServiceSetsPositionForSunTimes()
         Environment.SetEnvironmentVariable("GEO_LATITUDE", "52.37")
         Environment.SetEnvironmentVariable("GEO_LONGITUDE", "4.89")
+        Dim position = {Legacy.Latitude, Legacy.Longitude}
         Try
             Ui.Run(Sub()
                        Dim panel = Ui.StartPanel("Language", "EN")
@@ -16,7 +17,21 @@ Public Class RulesTests
                        Next
                        Assert.True(CDate(Legacy.SunSet(#2024-06-21#)) - CDate(Legacy.SunRise(#2024-06-21#)) > TimeSpan.FromHours(16))
                    End Sub)
+            ' St. John's is three and a half hours behind UTC in winter.
+            Environment.SetEnvironmentVariable("TZ", "America/St_Johns")
+            TimeZoneInfo.ClearCachedData()
+            Legacy.Latitude = 47.56
+            Legacy.Longitude = -52.71
+            Assert.StartsWith("07:", Legacy.SunRise(#2024-12-21#))
+            ' Far north the sun does not rise in December: a message says so, and the times still come.
+            Legacy.Latitude = 78.22
+            Legacy.Longitude = 15.65
+            Ui.Run(Sub() Assert.Equal(2, Ui.Dismissing(Sub() Assert.Matches("^\d\d:\d\d \d\d:\d\d$", Legacy.SunRise(#2024-12-21#) & " " & Legacy.SunSet(#2024-12-21#)))))
         Finally
+            Legacy.Latitude = position(0)
+            Legacy.Longitude = position(1)
+            Environment.SetEnvironmentVariable("TZ", Nothing)
+            TimeZoneInfo.ClearCachedData()
             Environment.SetEnvironmentVariable("GEO_LATITUDE", Nothing)
             Environment.SetEnvironmentVariable("GEO_LONGITUDE", Nothing)
         End Try
@@ -94,6 +109,7 @@ Public Class RulesTests
         Dim start = #2024-03-31 07:15#
         Dim withAlarm = VCalendar.VEVENT(start, start, "SDC", "a,b;c\d", "Sum", "", 15, True, VCalendar.Busy)
         Assert.Contains("DESCRIPTION:a\,b\;c\\d" & vbNewLine, withAlarm)
+        Assert.Contains("SUMMARY:1\n2\n3" & vbNewLine, VCalendar.VEVENT(start, start, "SDC", "", "1" & vbCrLf & "2" & vbLf & "3", "", -1, False, 9))
         Assert.Contains("DTSTART;TZID=" & TimeZoneInfo.Local.StandardName & ":20240331T071500", withAlarm)
         Assert.Contains("X-MICROSOFT-CDO-ALLDAYEVENT:TRUE", withAlarm)
         Assert.Contains("X-MICROSOFT-CDO-BUSYSTATUS:BUSY", withAlarm)
