@@ -212,6 +212,7 @@ Public Class FrmCAL
                 MsgBox(ex.Message, vbOKOnly Or vbCritical, LngStr("0053", strLNG))                     'Message
             End Try                                                                                    'Try
         End If                                                                                         'Records
+        objReader.Close()                                                                              'Close reader
         objCmd1.Dispose()                                                                              'Close command
         objConn.Close()                                                                                'Close database
     End Sub                                                                                            'Build ics file
@@ -338,7 +339,7 @@ Public Class FrmCAL
             Dim startRamadan As DateTime = New DateTime(intHijriYear, 9, 1, objHijriCalendar)
             Dim endRamadan As DateTime = New DateTime(intHijriYear, 10, 1, objHijriCalendar)
             Dim startHajj As DateTime = New DateTime(intHijriYear, 12, 10, objHijriCalendar)
-            Dim IsraeAseniMi As DateTime = New DateTime(intHijriYear, 1, 10, objHijriCalendar)
+            Dim IsraeAseniMi As DateTime = New DateTime(intHijriYear, 7, 27, objHijriCalendar)
             Dim IMuhamed As DateTime = New DateTime(intHijriYear, 3, 12, objHijriCalendar)
 
             ' Mark the holidays that fall in the Gregorian year

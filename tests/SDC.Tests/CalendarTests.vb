@@ -28,6 +28,7 @@ Public Class CalendarTests
                    Assert.Equal({"Monday;2025-01;"}, Ui.Query("SELECT `Day` || ';' || `Week` || ';' || `Description` FROM `SDC_CAL` WHERE `Date` = '2024-12-30'"))
                    Assert.Equal(104, Ui.Query("SELECT `ID` FROM `SDC_CAL` WHERE `Description` LIKE '%Weekend'").Count)
                    Assert.Equal(2, Ui.Query("SELECT `ID` FROM `SDC_CAL` WHERE `Description` LIKE '%Start of Ramadan%' OR `Description` LIKE '%Eid al-Fitr%'").Count)
+                   Assert.Equal({"2024-02-06"}, Ui.Query("SELECT `Date` || '' FROM `SDC_CAL` WHERE `Description` LIKE '%Isra and Miraj%'"))
                End Sub)
     End Sub
 
