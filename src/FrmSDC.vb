@@ -543,8 +543,8 @@ Public Class FrmSDC
     If mySqlDR.HasRows Then
       While mySqlDR.Read
         wtrFILE.WriteLine(String.Format("INSERT INTO `SDC_SET` (`KNAME`, `KVALUE`) VALUES('{0}', '{1}');",
-                                        mySqlDR.Item("KNAME"),
-                                        mySqlDR.Item("KVALUE")))
+                                        Escape(mySqlDR.Item("KNAME").ToString),
+                                        Escape(mySqlDR.Item("KVALUE").ToString)))
 
       End While
     End If
@@ -746,7 +746,7 @@ Public Class FrmSDC
     Me.Height = Lbl1.Height + 15
     ' The panel sits in the bottom-right corner of the primary screen's working area, which leaves
     ' out the taskbar. The extra 15 pixels cover the label's 8-pixel offset plus a margin.
-    Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.Width - Me.Width, Screen.PrimaryScreen.WorkingArea.Height - Me.Height)
+    Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.Right - Me.Width, Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height)
 
   End Sub
   Private Sub SaveReg()
@@ -860,8 +860,9 @@ Public Class FrmSDC
                 MsgBox(LngStr("0050", strLNG), 0 + 16, LngStr("0053", strLNG))
               End If
               ' arrFLD(3) is a string that implicit conversion turns into the Double parameter,
-              ' using the current culture's decimal separator.
-              DetailLine(arrFLD(0), arrFLD(1), arrFLD(2), arrFLD(3), arrFLD(4))
+              ' using the current culture's decimal separator. A line with a date warned about
+              ' above is left out.
+              If IsDate(arrFLD(1)) And IsDate(arrFLD(2)) Then DetailLine(arrFLD(0), arrFLD(1), arrFLD(2), arrFLD(3), arrFLD(4))
             Case 1
               arrFLD(0) = rdr.Item("SUBJECT").ToString
               arrFLD(1) = ""
@@ -1105,6 +1106,8 @@ Public Class FrmSDC
 
         Try
 
+          ' An error status leaves the stored address as it is, through the outer Catch.
+          frmPOS.EnsureSuccessStatusCode()
           Dim htcCON As HttpContent = frmPOS.Content()
 
           Try
@@ -1167,6 +1170,8 @@ Public Class FrmSDC
 
         Try
 
+          ' An error status leaves the stored address as it is, through the outer Catch.
+          frmPOS.EnsureSuccessStatusCode()
           Dim htcCON As HttpContent = frmPOS.Content()
 
           Try
