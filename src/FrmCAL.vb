@@ -36,16 +36,16 @@ Public Class FrmCAL
             ' Rbt1 means no file. Any other option writes Program.Path\SDC.ics and replaces an
             ' existing file because append is False.
             If Not Rbt1.Checked Then                                                                   'No ics file
-                Dim strFile As StreamWriter
-                strFile = New StreamWriter(Program.Path + "\SDC.ics", False, Encoding.UTF8)            'File
+                Dim wtrFile As StreamWriter
+                wtrFile = New StreamWriter(Program.Path + "\SDC.ics", False, Encoding.UTF8)            'File
                 ' One calendar header is written for the whole range. Each year only adds events,
                 ' and the footer is written once after the loop.
-                strFile.WriteLine(VCalendar.BeginVCalendar(Initials))                                  'Begin file
+                wtrFile.WriteLine(VCalendar.BeginVCalendar(Initials))                                  'Begin file
                 For iX = intFromYear To intToYear                                                      'Loop
-                    ICS(strFile, iX)                                                                   'Write ics file
+                    ICS(wtrFile, iX)                                                                   'Write ics file
                 Next                                                                                   'Loop
-                strFile.WriteLine(VCalendar.EndVCalendar)                                              'End file
-                strFile.Close()                                                                        'Close file
+                wtrFile.WriteLine(VCalendar.EndVCalendar)                                              'End file
+                wtrFile.Close()                                                                        'Close file
                 OpenFolder()                                                                           'Open folder
                 MyBase.Select()                                                                        'Focus
             End If                                                                                     'No ics file
@@ -146,14 +146,14 @@ Public Class FrmCAL
     ''' Option mapping: Rbt2 → 1 (holidays), Rbt3 → 2 (sun times), Rbt4 → 3 (both). Btn1_Click calls
     ''' this only when Rbt1 is not checked.
     ''' </summary>
-    Private Sub ICS(strFile As StreamWriter, intYear As Integer)                                       'Write ics file
+    Private Sub ICS(wtrFile As StreamWriter, intYear As Integer)                                       'Write ics file
         Dim intiCalendar As Integer                                                                    'Format
         If Rbt2.Checked Then intiCalendar = 1                                                          'Only holidays
         If Rbt3.Checked Then intiCalendar = 2                                                          'Only Sunrise and Sunset
         If Rbt4.Checked Then intiCalendar = 3                                                          'All
         ' ICSBuild only takes the year from this string. Day and month are both 01, so either
         ' day/month order parses to 1 January.
-        ICSBuild(strFile, "01/01/" + intYear.ToString + " 01:  00 PM", intiCalendar)                   'Write file
+        ICSBuild(wtrFile, "01/01/" + intYear.ToString + " 01:  00 PM", intiCalendar)                   'Write file
         If strLNG = "EN" Then                                                                          'Language EN
             AddMessage($"Building vCalendar file (*.ics) for year {intYear}.", Txt3, True, 50)         'Message
         Else                                                                                           'Language NL
@@ -164,7 +164,7 @@ Public Class FrmCAL
     ''' Writes the events for the year found in strBegin, reading that year's SDC_CAL rows in date
     ''' order. If there are no rows, nothing is written.
     ''' </summary>
-    Private Sub ICSBuild(strfile As StreamWriter, strBegin As String, intSRT As Integer)               'Build ics file
+    Private Sub ICSBuild(wtrFile As StreamWriter, strBegin As String, intSRT As Integer)               'Build ics file
         Dim dtmStart As Date                                                                           'Start
         Dim dtmSun As Date                                                                             'Sunrise/sunset
         Dim dtmSunD As Date                                                                            'Sunduration
@@ -185,17 +185,17 @@ Public Class FrmCAL
                         ' labeled "A, Weekend" is still written, with "Weekend" in its text.
                         If Not objReader("DESCRIPTION").ToString = "" And Not objReader("DESCRIPTION").ToString = "Weekend" Then 'Control
                             dtmStart = CDate(objReader("Date"))                                        'Event
-                            strfile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, objReader("DESCRIPTION").ToString, objReader("DESCRIPTION").ToString, "", 0, False, VCalendar.Free)) 'Address file
+                            wtrFile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, objReader("DESCRIPTION").ToString, objReader("DESCRIPTION").ToString, "", 0, False, VCalendar.Free)) 'Address file
                         End If                                                                         'Control
                     End If                                                                             'Event
                     If intSRT = 2 Or intSRT = 3 Then                                                   'Type
                         ' The time string from SunRise is appended to the row's date and parsed
                         ' back to a Date, so it must be in a form CDate accepts.
                         dtmStart = CDate(Format(objReader("Date"), "yyyy-MM-dd").ToString & " " & SunRise(dtmSun)) 'Start
-                        strfile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, LngStr("0610", strLNG), LngStr("0610", strLNG), "", 0, False, VCalendar.Free)) 'Sunrise
+                        wtrFile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, LngStr("0610", strLNG), LngStr("0610", strLNG), "", 0, False, VCalendar.Free)) 'Sunrise
                         dtmSunD = dtmStart                                                             'Sunrise
                         dtmStart = CDate(Format(objReader("Date"), "yyyy-MM-dd").ToString & " " & SunSet(dtmSun)) 'Start
-                        strfile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, LngStr("0611", strLNG), LngStr("0611", strLNG), "", 0, False, VCalendar.Free)) 'Sunset
+                        wtrFile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, LngStr("0611", strLNG), LngStr("0611", strLNG), "", 0, False, VCalendar.Free)) 'Sunset
                         ' Daylight length is sunset minus sunrise on the same day. Only hours and
                         ' minutes are shown and seconds are dropped. Example: 16:30 − 08:45 →
                         ' "07:45".
@@ -203,7 +203,7 @@ Public Class FrmCAL
                         Dim strDiff As String = String.Format("{0:D2}:{1:D2}", tspDuration.Hours, tspDuration.Minutes) 'Duration
                         ' The daylight-length event is timed at sunset, the same moment as the
                         ' sunset event.
-                        strfile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, LngStr("0614", strLNG) + " " + strDiff, LngStr("0614", strLNG) + " " + strDiff, "", 0, False, VCalendar.Free)) 'Sun duration
+                        wtrFile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, LngStr("0614", strLNG) + " " + strDiff, LngStr("0614", strLNG) + " " + strDiff, "", 0, False, VCalendar.Free)) 'Sun duration
                     End If                                                                             'Type
                 Loop                                                                                   'Loop
             Catch ex As Exception                                                                      'Catch
@@ -339,15 +339,15 @@ Public Class FrmCAL
             Dim startRamadan As DateTime = New DateTime(intHijriYear, 9, 1, objHijriCalendar)
             Dim endRamadan As DateTime = New DateTime(intHijriYear, 10, 1, objHijriCalendar)
             Dim startHajj As DateTime = New DateTime(intHijriYear, 12, 10, objHijriCalendar)
-            Dim IsraeAseniMi As DateTime = New DateTime(intHijriYear, 7, 27, objHijriCalendar)
-            Dim IMuhamed As DateTime = New DateTime(intHijriYear, 3, 12, objHijriCalendar)
+            Dim israAndMiraj As DateTime = New DateTime(intHijriYear, 7, 27, objHijriCalendar)
+            Dim birthdayProphet As DateTime = New DateTime(intHijriYear, 3, 12, objHijriCalendar)
 
             ' Mark the holidays that fall in the Gregorian year
             If Year(startIslamicNewYear) = intYear Then DbSQLExecuteSingle($"UPDATE `SDC_CAL` SET `Description` = `Description` || ', {LngStr("0801", strLNG)}' || '' WHERE `Date` = '{startIslamicNewYear:yyyy-MM-dd}';") 'Islamic new year
             ' Like the other lines, this appends ", label". The extra `|| ''` leaves the text
             ' unchanged, and the cleanup in CalendarFill later removes the leading comma.
-            If Year(IsraeAseniMi) = intYear Then DbSQLExecuteSingle($"UPDATE `SDC_CAL` SET `Description` = `Description` || ', {LngStr("0802", strLNG)}' || '' WHERE `Date` = '{IsraeAseniMi:yyyy-MM-dd}';") 'Isra and Mi'raj
-            If Year(IMuhamed) = intYear Then DbSQLExecuteSingle($"UPDATE `SDC_CAL` SET `Description` = `Description` || ', {LngStr("0803", strLNG)}' || '' WHERE `Date` = '{IMuhamed:yyyy-MM-dd}';") 'Birthday Prophets
+            If Year(israAndMiraj) = intYear Then DbSQLExecuteSingle($"UPDATE `SDC_CAL` SET `Description` = `Description` || ', {LngStr("0802", strLNG)}' || '' WHERE `Date` = '{israAndMiraj:yyyy-MM-dd}';") 'Isra and Mi'raj
+            If Year(birthdayProphet) = intYear Then DbSQLExecuteSingle($"UPDATE `SDC_CAL` SET `Description` = `Description` || ', {LngStr("0803", strLNG)}' || '' WHERE `Date` = '{birthdayProphet:yyyy-MM-dd}';") 'Birthday Prophets
             If Year(startRamadan) = intYear Then DbSQLExecuteSingle($"UPDATE `SDC_CAL` SET `Description` = `Description` || ', {LngStr("0804", strLNG)}' || '' WHERE `Date` = '{startRamadan:yyyy-MM-dd}';") 'Ramadan
             If Year(endRamadan) = intYear Then DbSQLExecuteSingle($"UPDATE `SDC_CAL` SET `Description` = `Description` || ', {LngStr("0805", strLNG)}' || '' WHERE `Date` = '{endRamadan:yyyy-MM-dd}';") 'End of Ramadan
             If Year(startHajj) = intYear Then DbSQLExecuteSingle($"UPDATE `SDC_CAL` SET `Description` = `Description` || ', {LngStr("0806", strLNG)}' || '' WHERE `Date` = '{startHajj:yyyy-MM-dd}';") 'Hajj

@@ -304,7 +304,7 @@ Public Class FrmDAT
     End Sub
 
     ' User clicks Grid ---------------------------------------------------------------------------------------------------
-    Private Sub Dgv3_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv1.CellClick
+    Private Sub Dgv1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv1.CellClick
 
         If Dgv1.CurrentRow Is Nothing Then Exit Sub                                                                       ' Kopfzeile einer leeren Tabelle
         ' Grid columns are found by the translated aliases used in Laden, with backticks removed

@@ -1102,13 +1102,13 @@ Public Class FrmSDC
 
       Try
 
-        Dim frmPOS As HttpResponseMessage = Await wsoCAL.GetAsync(strURL)
+        Dim hrmRSP As HttpResponseMessage = Await wsoCAL.GetAsync(strURL)
 
         Try
 
           ' An error status leaves the stored address as it is, through the outer Catch.
-          frmPOS.EnsureSuccessStatusCode()
-          Dim htcCON As HttpContent = frmPOS.Content()
+          hrmRSP.EnsureSuccessStatusCode()
+          Dim htcCON As HttpContent = hrmRSP.Content()
 
           Try
 
@@ -1132,8 +1132,8 @@ Public Class FrmSDC
 
         Finally
 
-          If frmPOS IsNot Nothing Then
-            DirectCast(frmPOS, IDisposable).Dispose()
+          If hrmRSP IsNot Nothing Then
+            DirectCast(hrmRSP, IDisposable).Dispose()
           End If
 
         End Try
@@ -1166,13 +1166,13 @@ Public Class FrmSDC
 
       Try
 
-        Dim frmPOS As HttpResponseMessage = Await wsoCAL.GetAsync(strURL)
+        Dim hrmRSP As HttpResponseMessage = Await wsoCAL.GetAsync(strURL)
 
         Try
 
           ' An error status leaves the stored address as it is, through the outer Catch.
-          frmPOS.EnsureSuccessStatusCode()
-          Dim htcCON As HttpContent = frmPOS.Content()
+          hrmRSP.EnsureSuccessStatusCode()
+          Dim htcCON As HttpContent = hrmRSP.Content()
 
           Try
 
@@ -1194,8 +1194,8 @@ Public Class FrmSDC
 
         Finally
 
-          If frmPOS IsNot Nothing Then
-            DirectCast(frmPOS, IDisposable).Dispose()
+          If hrmRSP IsNot Nothing Then
+            DirectCast(hrmRSP, IDisposable).Dispose()
           End If
 
         End Try

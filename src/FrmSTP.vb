@@ -43,7 +43,7 @@ Public Class FrmSTP
         AddMessage(LngStr("0117", strLNG), Txt4, False, 50)
     End Sub
 
-    Private Sub Dgv4_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv1.CellClick
+    Private Sub Dgv1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv1.CellClick
         If Dgv1.CurrentRow Is Nothing Then Exit Sub
         Lbl2.Text = Dgv1.CurrentRow.Cells(Replace(LngStr("0411", strLNG), "`", "")).Value.ToString
         Btn2.Enabled = True

@@ -81,7 +81,7 @@ Public Class Legacy
         Dim dblGemiddeldeAnomalie As Double
         Dim dblSeizoensHoek, dblSeizoensHoekAarde, dblDeclinatie, dblKeerkringsboog As Double
         ' Longitude in hours at 15 degrees per hour, so 75 gives 5.
-        Dim dblLongitudeToLatitude = Longitude / 15
+        Dim dblLongitudeHours = Longitude / 15
         ' Converting to text and back drops the time part. Then 04:00 of that day is used, which
         ' is also the moment looked up for the UTC offset below.
         dtmInputDate = Format(dtmInputDate, "yyyy-MM-dd")
@@ -89,9 +89,9 @@ Public Class Legacy
         If blnSetRise Then
             ' Approximate day of year at 6:00 for rising or 18:00 for setting, shifted by
             ' longitude.
-            dblD = dtmInputDate.DayOfYear + (6 - dblLongitudeToLatitude) / 24
+            dblD = dtmInputDate.DayOfYear + (6 - dblLongitudeHours) / 24
         Else
-            dblD = dtmInputDate.DayOfYear + (18 - dblLongitudeToLatitude) / 24
+            dblD = dtmInputDate.DayOfYear + (18 - dblLongitudeHours) / 24
         End If
         dblGemiddeldeAnomalie = 0.9856 * dblD - 3.289
         dblSeizoensHoek = dblGemiddeldeAnomalie + 1.916 * Math.Sin(dblGemiddeldeAnomalie * dblBER) + 0.02 * Math.Sin(2 * dblGemiddeldeAnomalie * dblBER) + 282.634
@@ -135,7 +135,7 @@ Public Class Legacy
         End If
         dblKeerkringsboog /= 15
         ' Local mean time minus longitude hours gives UTC.
-        dblE = dblKeerkringsboog + dblSeizoensHoekAarde - 0.06571 * dblD - 6.622 - dblLongitudeToLatitude
+        dblE = dblKeerkringsboog + dblSeizoensHoekAarde - 0.06571 * dblD - 6.622 - dblLongitudeHours
         Dim arrT() As String = Split(UTCOffSet(dtmInputDate), ":")
         ' The string parts convert to numbers implicitly, and the minutes take the hours' sign, so
         ' "+05" and "30" give 5.5 and "-03" and "30" give -3.5.
