@@ -4,7 +4,7 @@ Imports System.Text
 
 Public Class DataBase
 
-#Region " Declararions "
+#Region " Declarations "
 
 #End Region
 

@@ -20,7 +20,6 @@ Public Class Fill
 
         Dim CmbDataTable As New DataTable
         Dim SQLiteConnect1 As New SQLiteConnection
-        Dim SQLiteCmd1 As New SQLiteCommand
         Dim sda As SQLiteDataAdapter
 
         SQLiteConnect1.ConnectionString = SDC.Program.DbPrdConnectionString
@@ -55,7 +54,6 @@ Public Class Fill
         '   Chart : Chart
 
         Dim SQLiteConnect1 As New SQLiteConnection
-        Dim SQLiteCmd1 As SQLiteCommand
         Dim SQLiteDadapter As SQLiteDataAdapter
         Dim i As Integer
         Dim Row As Integer

@@ -72,7 +72,7 @@ Public Class FrmBPD
         Btn2.Enabled = True
         Btn1.Text = ModSDC.LngStr("0067", strLNG)
         ' Uses the same text format that is saved in Date and compared by date in Laden.
-        Txt1.Text = Format(Dgv1.CurrentRow.Cells(Replace(ModSDC.LngStr("0404", strLNG), "`", "")).Value, "yyyy-MM-dd HH:mm:ss").ToString
+        Txt1.Text = Format(Dgv1.CurrentRow.Cells(Replace(ModSDC.LngStr("0404", strLNG), "`", "")).Value, "yyyy-MM-dd HH:mm:ss")
         Txt2.Text = Dgv1.CurrentRow.Cells(Replace(ModSDC.LngStr("0418", strLNG), "`", "")).Value.ToString
         Txt3.Text = Dgv1.CurrentRow.Cells(Replace(ModSDC.LngStr("0407", strLNG), "`", "")).Value.ToString
         Txt4.Text = Dgv1.CurrentRow.Cells(Replace(ModSDC.LngStr("0413", strLNG), "`", "")).Value.ToString

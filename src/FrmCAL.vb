@@ -63,8 +63,6 @@ Public Class FrmCAL
     ''' </summary>
     Private Sub CalendarFill(intYear As Integer)                                                       'Build Calendar database
         Dim dtmFirstDay As Date                                                                        'Date
-        Dim intLongitude As Double = (Longitude)                                                       'Longitude
-        Dim intLatitude As Double = (Latitude)                                                         'Latitude
         ' The Easter-based labels below use offsets from this date. Example: Easter 2024-03-31
         ' gives -46 → 2024-02-14, -2 → 2024-03-29, +39 → 2024-05-09 and +50 → 2024-05-20.
         Dim dtmEaster As Date = Easter(intYear)                                                        'Easter
@@ -73,7 +71,7 @@ Public Class FrmCAL
         DbSQLExecuteSingle(String.Format("DELETE FROM SDC_CAL WHERE SUBSTR(Date, 1, 4) = '{0}';", intYear)) 'Delete year
         dtmFirstDay = CDate(intYear & "-01-01")                                                        'Start
         ' The loop stops when the date rolls into the next year, so it inserts 365 or 366 rows.
-        Do While CStr(Year(dtmFirstDay)) = intYear.ToString                                            'Loop
+        Do While Year(dtmFirstDay) = intYear                                                           'Loop
             If strLNG = "NL" Then                                                                      'Language Dutch
                 AddMessage($"Opbouwen Calendar database voor jaar {intYear}.", Txt3, True, 50)         'Message
             Else                                                                                       'Language English
@@ -191,10 +189,10 @@ Public Class FrmCAL
                     If intSRT = 2 Or intSRT = 3 Then                                                   'Type
                         ' The time string from SunRise is appended to the row's date and parsed
                         ' back to a Date, so it must be in a form CDate accepts.
-                        dtmStart = CDate(Format(objReader("Date"), "yyyy-MM-dd").ToString & " " & SunRise(dtmSun)) 'Start
+                        dtmStart = CDate(Format(objReader("Date"), "yyyy-MM-dd") & " " & SunRise(dtmSun))          'Start
                         wtrFile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, LngStr("0610", strLNG), LngStr("0610", strLNG), "", 0, False, VCalendar.Free)) 'Sunrise
                         dtmSunD = dtmStart                                                             'Sunrise
-                        dtmStart = CDate(Format(objReader("Date"), "yyyy-MM-dd").ToString & " " & SunSet(dtmSun)) 'Start
+                        dtmStart = CDate(Format(objReader("Date"), "yyyy-MM-dd") & " " & SunSet(dtmSun))          'Start
                         wtrFile.WriteLine(VCalendar.VEVENT(dtmStart, dtmStart, Initials, LngStr("0611", strLNG), LngStr("0611", strLNG), "", 0, False, VCalendar.Free)) 'Sunset
                         ' Daylight length is sunset minus sunrise on the same day. Only hours and
                         ' minutes are shown and seconds are dropped. Example: 16:30 − 08:45 →
@@ -298,8 +296,8 @@ Public Class FrmCAL
         Rbt3.Checked = CBool(Program.GetSetting("OnlySunRiseAndSunset", "0"))                          'Only SunRise and SunSet
         Rbt4.Checked = CBool(Program.GetSetting("All", "0"))                                           'All
         ' With no stored value, both years default to the current year.
-        Txt1.Text = Program.GetSetting("FromYear", Year(Now).ToString).ToString                        'From Year
-        Txt2.Text = Program.GetSetting("ToYear", Year(Now).ToString).ToString                          'To Year
+        Txt1.Text = Program.GetSetting("FromYear", Year(Now).ToString)                                 'From Year
+        Txt2.Text = Program.GetSetting("ToYear", Year(Now).ToString)                                   'To Year
         ' This guarantees that one export option is always selected, falling back to no file.
         If Not Rbt1.Checked And Not Rbt2.Checked And Not Rbt3.Checked And Not Rbt4.Checked Then        'Nothing selected
             Rbt1.Checked = True                                                                        'No file

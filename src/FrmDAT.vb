@@ -129,9 +129,6 @@ Public Class FrmDAT
     Private Sub Btn4_Click(sender As Object, e As EventArgs) Handles Btn4.Click
 
         Dim _DbConnection = New SQLite.SQLiteConnection
-        Dim _DbDataAdapter = New SQLite.SQLiteDataAdapter
-        Dim _DbDataSet = New DataSet
-        Dim _DbDataTable = New DataTable
         _DbConnection.ConnectionString = DbPrdConnectionString
 
         _DbConnection.Open()
@@ -162,9 +159,8 @@ Public Class FrmDAT
         If DbDR.HasRows Then                                                                                              ' Sind Daten vorhanden?
             While DbDR.Read()                                                                                             ' Ja --> alle ID's durchlaufen
                 intX += 10                                                                                                ' Neue ID berechnen
-                ' strSqlQuery is not cleared after the first batch, so it still begins with the
-                ' DELETE and INSERT into SDC_TMP. The second batch therefore refills SDC_TMP from
-                ' SDC_DAT before these UPDATEs run.
+                ' DbSQLExecuteMulti emptied strSqlQuery through its ByRef argument, so this second
+                ' batch holds only the statements added from here on.
                 strSqlQuery &= "UPDATE `SDC_TMP` SET `ID_TMP` = " & intX & " WHERE `ID` = " & DbDR("ID").ToString & ";"   ' Neue ID in den Datensatz eintragen
             End While
         End If
@@ -193,9 +189,6 @@ Public Class FrmDAT
     Private Function CheckForDividerLine() As Boolean
 
         Dim _DbConnection = New SQLite.SQLiteConnection
-        Dim _DbDataAdapter = New SQLite.SQLiteDataAdapter
-        Dim _DbDataSet = New DataSet
-        Dim _DbDataTable = New DataTable
         _DbConnection.ConnectionString = DbPrdConnectionString
 
         _DbConnection.Open()
@@ -215,9 +208,6 @@ Public Class FrmDAT
     Private Function CheckForHeaderLine() As Boolean
 
         Dim _DbConnection = New SQLite.SQLiteConnection
-        Dim _DbDataAdapter = New SQLite.SQLiteDataAdapter
-        Dim _DbDataSet = New DataSet
-        Dim _DbDataTable = New DataTable
         _DbConnection.ConnectionString = DbPrdConnectionString
 
         _DbConnection.Open()

@@ -140,11 +140,11 @@ Public Class FrmLOG
 
     Private Sub LoadReg()
         ' An unknown or missing value leaves the designer default, Rbt1 (NL), checked.
-        Select Case Program.GetSetting("Language", "").ToString
+        Select Case Program.GetSetting("Language", "")
             Case "NL" : Rbt1.Checked = True
             Case "EN" : Rbt2.Checked = True
         End Select
-        Txt1.Text = Program.GetSetting("Birth", "").ToString
+        Txt1.Text = Program.GetSetting("Birth", "")
         ' Accepts both "0" and the "True"/"False" that SaveReg writes.
         Cbx1.Checked = CBool(Program.GetSetting("Male", "0"))
         Txt2.Text = Program.GetSetting("Length", "")

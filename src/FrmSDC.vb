@@ -371,9 +371,6 @@ Public Class FrmSDC
 
     Dim mySqLiteCMD As New SQLiteCommand
     Dim cnCalc As New SQLiteConnection
-    Dim mySqlDA As New SQLiteDataAdapter
-    Dim mySqlDS As New DataSet
-    Dim mySqlDT As New DataTable
     Dim mySqlDR As SQLiteDataReader
     Dim strAMOUNT As String
     Dim strDATEFROM As String
@@ -721,9 +718,9 @@ Public Class FrmSDC
       Task_IPV6.Start()
     End If
 
-    strBRT = GetSetting("Birth", "").ToString
+    strBRT = GetSetting("Birth", "")
     blnMAL = CBool(GetSetting("Male", "0"))
-    strHGT = GetSetting("Length", "").ToString
+    strHGT = GetSetting("Length", "")
 
   End Sub
   Private Sub Language()
@@ -735,9 +732,9 @@ Public Class FrmSDC
 
     blnF01 = CBool(GetSetting("F01", "0"))
     blnF02 = CBool(GetSetting("F02", "0"))
-    strIP4 = GetSetting("IPv4", "").ToString
-    strIP6 = GetSetting("IPv6", "").ToString
-    strLNG = GetSetting("Language", "").ToString
+    strIP4 = GetSetting("IPv4", "")
+    strIP6 = GetSetting("IPv6", "")
+    strLNG = GetSetting("Language", "")
 
   End Sub
   Private Sub Reposition()
@@ -787,10 +784,6 @@ Public Class FrmSDC
 
     Static blnUPD As Boolean
     Dim cnCalc As New SQLiteConnection
-    Dim mySQLCmd As New SQLiteCommand
-    Dim mySQLDas As New SQLiteDataAdapter
-    Dim mySqlDS As New DataSet
-    Dim mySqlDT As New DataTable
     Dim intDay As Integer
 
     ' The static flag stops a nested rebuild while one is running, for example a timer tick
@@ -854,10 +847,10 @@ Public Class FrmSDC
               End If
               arrFLD(4) = rdr.Item("ID_LTP").ToString
               If Not IsDate(arrFLD(1)) Then
-                MsgBox(LngStr("0049", strLNG), 0 + 16, LngStr("0053", strLNG))
+                MsgBox(LngStr("0049", strLNG), vbOKOnly + vbCritical, LngStr("0053", strLNG))
               End If
               If Not IsDate(arrFLD(2)) Then
-                MsgBox(LngStr("0050", strLNG), 0 + 16, LngStr("0053", strLNG))
+                MsgBox(LngStr("0050", strLNG), vbOKOnly + vbCritical, LngStr("0053", strLNG))
               End If
               ' arrFLD(3) is a string that implicit conversion turns into the Double parameter,
               ' using the current culture's decimal separator. A line with a date warned about
@@ -891,8 +884,8 @@ Public Class FrmSDC
       CustomLine(LngStr("0603", strLNG) & String.Format("{0}", strVRS), strIPA, 1, "0")
       CustomLine(LngStr("0604", strLNG), UTCOffSet(Now), 1, "0")
       ' Coordinates show five decimals, so 52.1 appears as "52.10000".
-      CustomLine(LngStr("0605", strLNG), CStr(Latitude.ToString("##0.00000")), 1, "0")
-      CustomLine(LngStr("0606", strLNG), CStr(Longitude.ToString("##0.00000")), 1, "0")
+      CustomLine(LngStr("0605", strLNG), Latitude.ToString("##0.00000"), 1, "0")
+      CustomLine(LngStr("0606", strLNG), Longitude.ToString("##0.00000"), 1, "0")
       CustomLine(LngStr("0610", strLNG), SunRise(Now), 1, "0")
       CustomLine(LngStr("0611", strLNG), SunSet(Now), 1, "0")
       ' Change SUNRISE and SUNSET strings to dates and take the TIMESPAN between them
@@ -1125,7 +1118,7 @@ Public Class FrmSDC
           Finally
 
             If htcCON IsNot Nothing Then
-              DirectCast(htcCON, IDisposable).Dispose()
+              htcCON.Dispose()
             End If
 
           End Try
@@ -1133,7 +1126,7 @@ Public Class FrmSDC
         Finally
 
           If hrmRSP IsNot Nothing Then
-            DirectCast(hrmRSP, IDisposable).Dispose()
+            hrmRSP.Dispose()
           End If
 
         End Try
@@ -1141,7 +1134,7 @@ Public Class FrmSDC
       Finally
 
         If wsoCAL IsNot Nothing Then
-          DirectCast(wsoCAL, IDisposable).Dispose()
+          wsoCAL.Dispose()
         End If
 
       End Try
@@ -1187,7 +1180,7 @@ Public Class FrmSDC
           Finally
 
             If htcCON IsNot Nothing Then
-              DirectCast(htcCON, IDisposable).Dispose()
+              htcCON.Dispose()
             End If
 
           End Try
@@ -1195,7 +1188,7 @@ Public Class FrmSDC
         Finally
 
           If hrmRSP IsNot Nothing Then
-            DirectCast(hrmRSP, IDisposable).Dispose()
+            hrmRSP.Dispose()
           End If
 
         End Try
@@ -1203,7 +1196,7 @@ Public Class FrmSDC
       Finally
 
         If wsoCAL IsNot Nothing Then
-          DirectCast(wsoCAL, IDisposable).Dispose()
+          wsoCAL.Dispose()
         End If
 
       End Try

@@ -56,7 +56,7 @@ Public Class FrmVEW
 
   End Sub
   Private Sub LoadReg()
-    Cmb1.SelectedIndex = Cmb1.FindStringExact(Program.GetSetting("Year", Year(Now()).ToString()).ToString())
+    Cmb1.SelectedIndex = Cmb1.FindStringExact(Program.GetSetting("Year", Year(Now()).ToString()))
     If Cmb1.SelectedIndex < 0 Then
       Call Functions.AddMessage(LngStr("0095", strLNG), Txt1, False, 50)
     End If
